@@ -51,4 +51,29 @@ Module ModulAPIPublic
     ''' </summary>
     Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
+    'Число из текста с точкой или запятой
+    Function CDbl_Text(ByVal Text As String) As Double
+        On Error Resume Next
+        CDbl_Text = Val(Replace(Text, ",", "."))
+    End Function
+
+    'Только цифры, Backspace и один разделитель
+    Function ProverkaTolkoCifraAutoZapitai(ByVal Text As String, ByVal KeyCode As Short) As Short
+        On Error Resume Next
+        If (KeyCode >= 48 And KeyCode <= 57) Or KeyCode = 8 Then Return KeyCode
+        If KeyCode <> 44 And KeyCode <> 46 Then Return 0
+        If InStr(Text, ",") <> 0 Or InStr(Text, ".") <> 0 Then Return 0
+        If RazdelitelTochZapiat = True Then Return 44
+        Return 46
+    End Function
+
+    'Вернуть окно программы на передний план
+    Sub SubActivationProgram(ByVal Forma As Form)
+        On Error Resume Next
+        If Forma.WindowState = FormWindowState.Minimized Then Forma.WindowState = FormWindowState.Normal
+        Forma.Show()
+        Forma.BringToFront()
+        Forma.Activate()
+    End Sub
+
 End Module

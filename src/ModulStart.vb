@@ -10,6 +10,31 @@ Module ModulStart
 
     Public AppCADPodklusen As Boolean = False
 
+    'Запуск программы
+    <STAThread()>
+    Sub Main()
+        NamePrograma = "RoomDim"
+        VersionPrograma = My.Application.Info.Version.ToString
+        NomerVersionPrograma = VersionPrograma
+        SaitPrograma = "https://example.com/roomdim"
+        EmailPrograma = "roomdim@example.com"
+        PutFileVersionSite = "https://example.com/roomdim/version.txt"
+        NamePapkaINISaveOpen = "RoomDim"
+        PutiFailovSohranenia()
+        FilePolniiPutLang = PutPapkaSaveOpenINI & "\Lang.ini"
+        ActivLang = UniGetINI(FilePolniiPutLang, "Lang", "Lang", "en")
+        If ActivLang = "ru" Then LangPrograma = "Rus" Else LangPrograma = "Eng"
+        Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(ActivLang)
+        RazdelitelTochZapiat = (Threading.Thread.CurrentThread.CurrentUICulture.NumberFormat.NumberDecimalSeparator = ",")
+        GetLib()
+        SubPoluchitINIFOknoRoomDim()
+        FOknoRoomDim.SubStartFormRoomDim()
+        ZapuskProgrammi = True
+        StartNews()
+        StartUpdate()
+        Application.Run(FOknoRoomDim)
+    End Sub
+
     ''' <summary>
     ''' Attaches to the CAD picked on the form, or starts it if the user agrees. AppCADPodklusen
     ''' becomes True only at the very end, so every early exit leaves it False.
