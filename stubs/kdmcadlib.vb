@@ -1,8 +1,12 @@
 ' Stand-in for the maker's licensing and CAD-connection library (kdmcadlib), which can't be had:
-' the licence calls do nothing and activation always refuses.
+' the licence calls do nothing and activation always refuses. The CADs it starts are the
+' stand-ins in CAD.vb.
 Namespace kdmcadlib
 
     Public Class kdmcadlibclass
+
+        'Запущенные CAD по ProgID
+        Private Shared ReadOnly Zapushennie As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
 
         Public Sub StartDLL(ByVal Rezim As String)
         End Sub
@@ -30,14 +34,22 @@ Namespace kdmcadlib
             Return ""
         End Function
 
+        ' The running CAD started under ProgID or, for a versioned ProgID such as
+        ' AutoCAD.Application.24.1, the one started under the ProgID without the number whose
+        ' Version begins with that number.
         Public Function GetObjectCAD(ByVal ProgID As String) As Object
+            If Zapushennie.ContainsKey(ProgID) Then Return Zapushennie(ProgID)
+            For Each Zapushen In Zapushennie
+                Dim Nomer As String = Mid(ProgID, Len(Zapushen.Key) + 2)
+                If ProgID.StartsWith(Zapushen.Key & ".", StringComparison.OrdinalIgnoreCase) AndAlso Nomer <> "" AndAlso Nomer.Trim("0123456789.".ToCharArray()) = "" AndAlso Zapushen.Value.Version.StartsWith(Nomer) Then Return Zapushen.Value
+            Next
             Err.Raise(429)
             Return Nothing
         End Function
 
         Public Function CreateObjectCAD(ByVal ProgID As String) As Object
-            Err.Raise(429)
-            Return Nothing
+            CreateObjectCAD = CreateObject(ProgID)
+            Zapushennie(ProgID) = CreateObjectCAD
         End Function
 
     End Class

@@ -7,8 +7,8 @@ Public Class TestZapusk
         NovayaPapkaAPPDATA()
         FilePolniiPutLang = PutPapkaSaveOpenINI & "\Lang.ini"
         SubIzmenitLang("ru")
-        File.WriteAllText(PutPapkaSaveOpenINI & "\FormRoomDim.ini", "[FormRoomDim]" & vbCrLf & "TextName3=Kladovka" & vbCrLf &
-                          "OptionName1=False" & vbCrLf & "OptionName3=True" & vbCrLf & "ComboVersiaCAD=nanoCAD" & vbCrLf)
+        File.WriteAllText(PutPapkaSaveOpenINI & "\FormRoomDim.ini", "[FormRoomDim]" & vbCrLf & "TextName5=Kladovka" & vbCrLf &
+                          "OptionName1=False" & vbCrLf & "OptionName5=True" & vbCrLf & "ComboVersiaCAD=nanoCAD" & vbCrLf)
         AddHandler Application.Idle, AddressOf PosmotretIZakrit
         Dim Kultura = Threading.Thread.CurrentThread.CurrentUICulture
         Try
@@ -23,7 +23,7 @@ Public Class TestZapusk
     Private Sub PosmotretIZakrit(sender As Object, e As EventArgs)
         RemoveHandler Application.Idle, AddressOf PosmotretIZakrit
         With Forma()
-            Uvideno = {.MnuLangCombo.Text, .Text_Name3.Text, .Option_Name3.Checked, .Combo_VersiaCAD.Text, .Combo_NomerAutoCAD.Enabled, .Visible}
+            Uvideno = {.MnuLangCombo.Text, .Text_Name5.Text, .Option_Name5.Checked, .Combo_VersiaCAD.Text, .Combo_NomerAutoCAD.Enabled, .Visible}
             .Close()
         End With
     End Sub
