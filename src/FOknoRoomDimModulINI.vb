@@ -141,22 +141,21 @@ Module FOknoRoomDimModulINI
             .Text_Name13.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "TextName13", .Text_Name13.Text)
             .Text_Name14.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "TextName14", .Text_Name14.Text)
             .Text_Name15.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "TextName15", .Text_Name15.Text)
-            ' This key is written from Checked in the save routine but read back into CheckState
-            ' here. Any change to how either side stores or reads it must still suit the other.
-            .Check_HeightText.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckHeightText", .Check_HeightText.CheckState)
+            ' The check boxes are written from Checked as "True"/"False" and read back into Checked.
+            .Check_HeightText.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckHeightText", .Check_HeightText.Checked)
             .Text_Height.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "TextHeight", .Text_Height.Text)
             .Text_Separator.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "TextSeparator", .Text_Separator.Text)
-            .Check_Name.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckName", .Check_Name.CheckState)
-            .Check_MM.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckMM", .Check_MM.CheckState)
-            .Check_M.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckM", .Check_M.CheckState)
-            .Check_Inch.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckInch", .Check_Inch.CheckState)
+            .Check_Name.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckName", .Check_Name.Checked)
+            .Check_MM.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckMM", .Check_MM.Checked)
+            .Check_M.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckM", .Check_M.Checked)
+            .Check_Inch.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckInch", .Check_Inch.Checked)
             ' These two pass the fixed string "0" rather than the combo's current text.
             .Combo_ZnakMM.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "ComboZnakMM", "0")
             .Combo_ZnakM.Text = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "ComboZnakM", "0")
-            .Check_NameMM.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameMM", .Check_NameMM.CheckState)
-            .Check_NameM.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameM", .Check_NameM.CheckState)
-            .Check_NameInch.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameInch", .Check_NameInch.CheckState)
-            .Check_Multi.CheckState = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckMulti", .Check_Multi.CheckState)
+            .Check_NameMM.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameMM", .Check_NameMM.Checked)
+            .Check_NameM.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameM", .Check_NameM.Checked)
+            .Check_NameInch.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckNameInch", .Check_NameInch.Checked)
+            .Check_Multi.Checked = UniGetINI(FilePolniiPutINI, NazvanieRazdela, "CheckMulti", .Check_Multi.Checked)
 
         End With
 
