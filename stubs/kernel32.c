@@ -130,13 +130,14 @@ int GetPrivateProfileStringW(const char *section, const char *key, const char *d
     if (!line) { value = def ? def : ""; value_end = value + strlen(value); }
     int chars = 0;
     const char *p = value;
-    /* Whole characters only, at most size - 1 of them and no more bytes than the buffer holds. */
-    while (p < value_end && chars < size - 1) {
+    /* Whole characters only, at most size - 1 UTF-16 units and no more bytes than the buffer holds. */
+    while (p < value_end) {
         const char *q = p + 1;
+        int units = (unsigned char)*p >= 0xF0 ? 2 : 1;
         while (q < value_end && (*q & 0xC0) == 0x80) q++;
-        if (q - value > size - 1) break;
+        if (chars + units > size - 1 || q - value > size - 1) break;
         p = q;
-        chars++;
+        chars += units;
     }
     memcpy(buf, value, p - value);
     buf[p - value] = 0;
