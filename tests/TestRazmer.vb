@@ -32,12 +32,13 @@ Public Class TestRazmer
     'Углы с «командной строки» CAD; возвращает то, что CAD напечатал
     Private Function Razmetit(ByVal Vvod As String, ByVal Deistvie As Action) As String
         Dim Vivod As New StringWriter()
+        Dim Bilo As TextWriter = Console.Out
         Console.SetIn(New StringReader(Vvod))
         Console.SetOut(Vivod)
         Try
             Deistvie()
         Finally
-            Console.SetOut(New StreamWriter(Console.OpenStandardOutput()) With {.AutoFlush = True})
+            Console.SetOut(Bilo)
         End Try
         Return Vivod.ToString()
     End Function
@@ -71,9 +72,9 @@ Public Class TestRazmer
     <Fact>
     Sub VisotaTeksta_IzPoliaSZapiatoi()
         Forma().Check_HeightText.Checked = True
-        Forma().Text_Height.Text = "2,5"
+        Forma().Text_Height.Text = "3,5"
         Dim Vivod = Razmetit("0,0" & vbLf & "100,100" & vbLf, AddressOf StartDimRoom)
-        Assert.StartsWith("MText at 50,50 height 2.5 attachment 5", Teksti(Vivod)(0))
+        Assert.StartsWith("MText at 50,50 height 3.5 attachment 5", Teksti(Vivod)(0))
     End Sub
 
     <Fact>
