@@ -127,7 +127,6 @@ int GetPrivateProfileStringW(const char *section, const char *key, const char *d
     const char *value = def ? def : "", *value_end = value + strlen(value), *line = NULL, *end;
     if (size <= 0) return 0;
     if (section && key && read_ini(path, &f)) find_key(f.text, section, key, &line, &end, &value, &value_end);
-    if (!line) { value = def ? def : ""; value_end = value + strlen(value); }
     int chars = 0;
     const char *p = value;
     /* Whole characters only, at most size - 1 UTF-16 units and no more bytes than the buffer holds. */
