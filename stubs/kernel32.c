@@ -1,7 +1,10 @@
 /* Stand-in for the Windows kernel32 calls that RoomDim declares (ModulINIPublic, ModulAPIPublic):
    GetPrivateProfileStringW, WritePrivateProfileStringW and Sleep, built into libkernel32.so
    for Mono. Mono hands the strings over as UTF-8; a file that begins with the UTF-16LE
-   byte-order mark is read and written as UTF-16LE, any other as UTF-8. */
+   byte-order mark is read and written as UTF-16LE, any other as UTF-8. Mono copies each string
+   argument back after the call, as many bytes as the string has characters, and throws on a
+   partial UTF-8 character; so GetPrivateProfileStringW blanks lpDefault (the caller's own copy)
+   once it has been used, and a non-ASCII default no longer loses the value read. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -140,6 +143,7 @@ int GetPrivateProfileStringW(const char *section, const char *key, const char *d
     }
     memcpy(buf, value, p - value);
     buf[p - value] = 0;
+    if (def) memset((char *)def, ' ', strlen(def));
     free(f.text);
     return chars;
 }

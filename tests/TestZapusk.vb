@@ -11,19 +11,21 @@ Public Class TestZapusk
                           "OptionName1=False" & vbCrLf & "OptionName5=True" & vbCrLf & "ComboVersiaCAD=nanoCAD" & vbCrLf)
         AddHandler Application.Idle, AddressOf PosmotretIZakrit
         Dim Kultura = Threading.Thread.CurrentThread.CurrentUICulture
+        RoomDim.My.MyProject.Forms.FOknoRoomDim = Nothing
         Try
             ModulStart.Main()
         Finally
             Threading.Thread.CurrentThread.CurrentUICulture = Kultura
             ZapuskProgrammi = False
         End Try
-        Assert.Equal({"Russian", "Kladovka", True, "nanoCAD", False, True}, Uvideno)
+        Assert.Equal({"Russian", "Kladovka", True, "nanoCAD", False, True, "О программе", "Старт", "Кухня"}, Uvideno)
     End Sub
 
     Private Sub PosmotretIZakrit(sender As Object, e As EventArgs)
         RemoveHandler Application.Idle, AddressOf PosmotretIZakrit
         With Forma()
-            Uvideno = {.MnuLangCombo.Text, .Text_Name5.Text, .Option_Name5.Checked, .Combo_VersiaCAD.Text, .Combo_NomerAutoCAD.Enabled, .Visible}
+            Uvideno = {.MnuLangCombo.Text, .Text_Name5.Text, .Option_Name5.Checked, .Combo_VersiaCAD.Text, .Combo_NomerAutoCAD.Enabled, .Visible,
+                       .MnuAbout.Text, .Button_Start.Text, .Text_Name2.Text}
             .Close()
         End With
     End Sub
