@@ -37,7 +37,7 @@ Public Class FOknoRoomDim
         Me.SetStyle(ControlStyles.DoubleBuffer, True)
         Dim x() As String
         x = Environment.GetCommandLineArgs
-        If x(0) = "Show" Then
+        If x.Length > 1 AndAlso x(1) = "Show" Then
             Me.Show()
             Me.WindowState = FormWindowState.Normal
         End If
@@ -94,7 +94,7 @@ Public Class FOknoRoomDim
         ' The new language is shown only after a restart. Answering No keeps the current
         ' interface.
         If MsgBox("Restart program !!!",
-       vbQuestion + vbCritical + vbYesNo, NamePrograma) = vbYes Then
+       vbQuestion + vbYesNo, NamePrograma) = vbYes Then
             Application.Restart()
         End If
     End Sub

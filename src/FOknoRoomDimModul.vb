@@ -169,7 +169,7 @@ Nazad:
                 If .Check_NameInch.Checked = True Then DimText1 = DimText1 & " " & .Check_NameInch.Text
             End If
             'Добавление и устанавливаем текст
-            DimText = ThisDrawing.ModelSpace.AddMText(pointMidl, DX, DimText1)
+            DimText = ThisDrawing.ModelSpace.AddMText(pointMidl, Math.Abs(DX), DimText1)
             ' 5 is middle-centre attachment, so the text is centred on pointMidl.
             DimText.AttachmentPoint = 5
             DimText.InsertionPoint = pointMidl

@@ -42,10 +42,9 @@ Module ModulAPIPublic
     ''' </summary>
     Public Declare Unicode Function StrCmpLogicalW Lib "shlwapi.dll" (ByVal s1 As String, ByVal s2 As String) As Integer
     ''' <summary>
-    ''' Without the Unicode keyword the strings are passed as ANSI, so characters outside the system
-    ''' code page do not survive.
+    ''' Unicode, so characters outside the system code page survive.
     ''' </summary>
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Public Declare Unicode Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteW" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     ''' <summary>
     ''' Sleep(0) gives up the rest of the current time slice without waiting.
     ''' </summary>

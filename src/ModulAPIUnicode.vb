@@ -19,24 +19,23 @@ Module ModulAPIUnicode
     'Удалить в Юникод
     Public Function UnicodeDeleteFile(ByVal PutFail As String) As Boolean
         On Error Resume Next
-        ' All the Boolean helpers below return True even when the operation failed, because On
-        ' Error Resume Next swallows the exception.
+        ' The Boolean helpers below return False when the operation raised an error.
         System.IO.File.Delete(PutFail)
-        Return True
+        Return Err.Number = 0
     End Function
     'Копировать файли в Юникод
     Public Function UnicodeCopyFile(ByVal PutFailOriginal As String, ByVal PutFailNew As String) As Boolean
         On Error Resume Next
         ' The True argument overwrites an existing target file.
         System.IO.File.Copy(PutFailOriginal, PutFailNew, True)
-        Return True
+        Return Err.Number = 0
     End Function
     'Переместить файл в Юникод
     Public Function UnicodeMoveFile(ByVal PutFailOriginal As String, ByVal PutFailNew As String) As Boolean
         On Error Resume Next
-        ' File.Move fails if the target already exists, and True is still returned.
+        ' File.Move fails if the target already exists, and False is returned.
         System.IO.File.Move(PutFailOriginal, PutFailNew)
-        Return True
+        Return Err.Number = 0
     End Function
     ' Наличие папки
     Public Function UnicodeNaitiPapku(ByVal strPathName As String) As Boolean
@@ -51,21 +50,22 @@ Module ModulAPIUnicode
     Public Function UnicodeSozdatFolder(ByVal PutFolder As String) As Boolean
         On Error Resume Next
         System.IO.Directory.CreateDirectory(PutFolder)
-        Return True
+        Return Err.Number = 0
     End Function
     'Удалить папку
     Public Function UnicodeDeleteFolder(ByVal PutFolder As String) As Boolean
         On Error Resume Next
         ' Recursive: deletes subfolders and files.
         System.IO.Directory.Delete(PutFolder, True)
-        Return True
+        Return Err.Number = 0
     End Function
     'Копировать папки и ее содержимое
     Public Function UnicodeCopyFolder(ByVal PutFailOriginal As String, ByVal PutFailNew As String) As Boolean
         On Error Resume Next
-        ' Without an overwrite flag, an existing file at the target makes the copy fail part-way.
+        ' Without an overwrite flag, an existing file at the target makes the copy fail part-way,
+        ' and False is returned.
         My.Computer.FileSystem.CopyDirectory(PutFailOriginal, PutFailNew)
-        Return True
+        Return Err.Number = 0
     End Function
     'Возвращает количество файлов в папке и ее подпапках
     Public Function UnicodeCountFileAllFolder(ByVal strPathName As String, ByVal type As String) As Integer
@@ -85,7 +85,7 @@ Module ModulAPIUnicode
         Using swOutput As System.IO.StreamWriter = System.IO.File.AppendText(PutFail)
             swOutput.WriteLine(NewString)
         End Using
-        Return True
+        Return Err.Number = 0
     End Function
     'Размер файла в юникод UNICODE
     Public Function UnicodeSizeFile(ByVal PutFail As String) As Integer

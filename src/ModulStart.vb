@@ -202,8 +202,6 @@ Module ModulStart
         If (AppCADMarka = "AutoCAD") Then
         End If
 
-        ' The AutoCAD version below is read through ThisDrawing, so with False it depends on the
-        ' value set by an earlier call.
         If (ProverkaOpenDoc = True) Then
             ThisDrawing = AppCAD.ActiveDocument
 
@@ -224,7 +222,7 @@ Module ModulStart
 
             Case "AutoCAD"
 
-                Dim KadVersia As String = ThisDrawing.Application.Version
+                Dim KadVersia As String = AppCAD.Version
                 ' Only the first four characters are compared, e.g. "24.1..." gives "24.1" and
                 ' 2022. A shorter string raises an error that is skipped, so 2050 stays.
                 KadVersia = KadVersia.Substring(0, 4)

@@ -149,7 +149,9 @@ Namespace CAD
     Public Class ModelSpace
         Friend ReadOnly Teksti As New List(Of MText)
 
+        ' A negative width is refused, as the CAD does.
         Public Function AddMText(ByVal InsertionPoint As Object, ByVal Width As Double, ByVal Text As String) As MText
+            If Width < 0 Then Throw New COMException("Invalid input")
             Dim Tekst As New MText With {.InsertionPoint = InsertionPoint, .Width = Width, .TextString = Text}
             Teksti.Add(Tekst)
             Return Tekst

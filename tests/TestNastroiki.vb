@@ -36,6 +36,14 @@ Public Class TestNastroiki
     End Sub
 
     <Fact>
+    Sub DobavlenieStroki_VFailIVNetPapku()
+        Dim Papka = NovayaPapkaAPPDATA()
+        Assert.True(UnicodeAddStringToFileUTF8(Papka & "spisok.txt", "Kladovka"))
+        Assert.Equal("Kladovka" & Environment.NewLine, File.ReadAllText(Papka & "spisok.txt"))
+        Assert.False(UnicodeAddStringToFileUTF8(Papka & "net/spisok.txt", "Kladovka"))
+    End Sub
+
+    <Fact>
     Sub OProgramme_PokazivaetsiaSkrivaetsiaIOtkrivaetSait()
         NamePrograma = "RoomDim"
         VersionPrograma = "1.2.3"

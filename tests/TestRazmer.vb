@@ -51,8 +51,12 @@ Public Class TestRazmer
     Sub KnopkaStart_PishetImiaIRazmeriVTsentre()
         With Forma()
             Dim Vivod = Razmetit("0,0" & vbLf & "3500,4000" & vbLf, Sub() Sobitie(.Button_Start, "Click", EventArgs.Empty))
-            Assert.Equal({"MText at 1750,2000 height 2.5 attachment 5: \A1;" & .Text_Name3.Text & "\P3500x4000 " & .Check_NameMM.Text &
-                          "\P3.5x4 " & .Check_NameM.Text & "\P11'-5{\H0.7x;\S3/4;}""x13'-1{\H0.7x;\S1/2;}"" " & .Check_NameInch.Text}, Teksti(Vivod))
+            Dim Tekst = "MText at 1750,2000 height 2.5 attachment 5: \A1;" & .Text_Name3.Text & "\P3500x4000 " & .Check_NameMM.Text &
+                        "\P3.5x4 " & .Check_NameM.Text & "\P11'-5{\H0.7x;\S3/4;}""x13'-1{\H0.7x;\S1/2;}"" " & .Check_NameInch.Text
+            Assert.Equal({Tekst}, Teksti(Vivod))
+            'Углы справа налево дают тот же текст
+            Vivod = Razmetit("3500,4000" & vbLf & "0,0" & vbLf, Sub() Sobitie(.Button_Start, "Click", EventArgs.Empty))
+            Assert.Equal({Tekst, Tekst}, Teksti(Vivod))
         End With
     End Sub
 
