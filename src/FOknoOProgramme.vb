@@ -39,7 +39,7 @@ Public Class FOknoOProgramme
 
     Private Sub Label_Site_Click(sender As Object, e As EventArgs) Handles TXT_Site.Click
         On Error Resume Next
-        ShellExecute(Me.Handle.ToInt32, "open", TXT_Site.Text, "", "", 5)
+        ShellExecute(Me.Handle.ToInt32, "open", TXT_Site.Text, "", "", SW_SHOW)
 
     End Sub
 

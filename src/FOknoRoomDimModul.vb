@@ -243,7 +243,7 @@ Nazad:
             End If
         Next
         For znamIn = PError1 To Len(RString)
-            If Mid(RString, znamIn, 1) = " " Or Mid(RString, znamIn, 1) = Chr(34) Then
+            If Mid(RString, znamIn, 1) = " " Or Mid(RString, znamIn, 1) = ControlChars.Quote Then
                 PznamMe = znamIn
                 Exit For
             End If
