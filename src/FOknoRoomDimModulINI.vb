@@ -1,6 +1,3 @@
-Imports RoomDim.ModulINIPublic
-Imports RoomDim.ModulAPIUnicode
-
 ''' <summary>
 ''' Saves and restores the room-dimensioning form's settings in FormRoomDim.ini, and stores the
 ''' chosen interface language.
@@ -29,9 +26,7 @@ Module FOknoRoomDimModulINI
 
         ' Reads the default instance of the form. Settings entered in any other open instance of
         ' FOknoRoomDim are not saved.
-        Dim EnaProekt As FOknoRoomDim = FOknoRoomDim
-
-        With EnaProekt
+        With FOknoRoomDim
 
             ' The section and key names are shared with SubPoluchitINIFOknoRoomDim. Renaming a key
             ' here orphans values already saved under the old name.
@@ -100,9 +95,7 @@ Module FOknoRoomDimModulINI
 
         ' Restores into the default instance of the form, so it must be the instance that is later
         ' shown.
-        Dim EnaProekt As FOknoRoomDim = FOknoRoomDim
-
-        With EnaProekt
+        With FOknoRoomDim
 
             ' The section and key names must match those in SubSohranitINIFOknoRoomDim, or saved
             ' values will not be found.

@@ -72,8 +72,7 @@ Module ModulAPIUnicode
         On Error Resume Next
         If System.IO.Directory.Exists(strPathName) Then
             ' Counts files matching the pattern type, such as "*.ini", in all subfolders.
-            Dim StartCount As Integer = System.IO.Directory.GetFiles(strPathName, type, IO.SearchOption.AllDirectories).Length 'length returns number of files in array
-            UnicodeCountFileAllFolder = StartCount
+            UnicodeCountFileAllFolder = System.IO.Directory.GetFiles(strPathName, type, IO.SearchOption.AllDirectories).Length
         Else
             UnicodeCountFileAllFolder = 0
         End If
@@ -90,9 +89,8 @@ Module ModulAPIUnicode
     'Размер файла в юникод UNICODE
     Public Function UnicodeSizeFile(ByVal PutFail As String) As Integer
         On Error Resume Next
-        Dim fiStream As New System.IO.FileInfo(PutFail)
         ' Length is Long; a missing file, or a size beyond Integer range, makes this line fail and
         ' the function returns 0.
-        Return fiStream.Length
+        Return New System.IO.FileInfo(PutFail).Length
     End Function
 End Module

@@ -1,4 +1,3 @@
-Imports RoomDim.ModulAPIPublic
 Module ModulDLLNews
 
     Public Sub StartNews()

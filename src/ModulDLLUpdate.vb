@@ -1,4 +1,3 @@
-Imports RoomDim.ModulAPIPublic
 Module ModulDLLUpdate
 
     Public Sub StartUpdate()

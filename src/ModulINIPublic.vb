@@ -10,23 +10,21 @@ Module ModulINIPublic
     Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
     Sub UniWriteINI(ByVal iniFileName As String, ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
         On Error Resume Next
-        Dim Dummy As Integer
         ' INI values are line-based, so line breaks are stored as spaces.
         ParamVal = Replace(ParamVal, vbCr, " ")
         ParamVal = Replace(ParamVal, vbLf, " ")
-        Dummy = WritePrivateProfileString(Section, ParamName, ParamVal, iniFileName)
+        WritePrivateProfileString(Section, ParamName, ParamVal, iniFileName)
     End Sub
     Function UniGetINI(ByVal IniFileName As String, ByVal Section As String, ByVal ParamName As String, ByVal ParamDefault As String) As String
         On Error Resume Next
-        Dim tmp, StrResult As String
+        Dim tmp As String
         Dim numChar As Long
         ' The value read is limited to 4096 characters; longer values are cut.
         tmp = Space(4096)
         numChar = GetPrivateProfileString(Section, ParamName, ParamDefault, tmp, Len(tmp), IniFileName)
         ' numChar is the number of characters copied, not counting the terminating null. A missing
         ' key returns ParamDefault.
-        StrResult = Left(tmp, numChar)
-        UniGetINI = StrResult
+        UniGetINI = Left(tmp, numChar)
     End Function
     ' Удалить целую секцию INI
     Sub SubDeleteSectionINI(ByVal NameFileINI As String, ByVal NameSection As String)
@@ -35,9 +33,8 @@ Module ModulINIPublic
     End Sub
     Private Sub SubDeleteKeyINI(ByRef sINIFile As String, ByRef sSection As String, ByRef sKey As String)
         On Error Resume Next
-        Dim Dummy As Integer
         ' A null value deletes the key.
-        Dummy = WritePrivateProfileString(sSection, sKey, vbNullString, sINIFile)
+        WritePrivateProfileString(sSection, sKey, vbNullString, sINIFile)
     End Sub
     'Создать файл в Юникоде
     Public Function SubSozdatFileUnicodeINI(ByVal PolniPutFile As String) As Boolean
