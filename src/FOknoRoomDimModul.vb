@@ -37,7 +37,7 @@ Module FOknoRoomDimModul
         Application.DoEvents()
         Application.DoEvents()
         With FOknoRoomDim
-            Dim DimText2 As String = .Text_Separator.Text
+            Dim DimSeparator As String = .Text_Separator.Text
             Dim DimHeight As Double = CDbl_Text(.Text_Height.Text)
             Dim DimName As String = ""
             If .Option_Name1.Checked = True Then DimName = .Text_Name1.Text
@@ -62,13 +62,13 @@ Nazad:
             'Единицы измерения
             Dim iLUnitsOrigVal As Short
             iLUnitsOrigVal = ThisDrawing.GetVariable("INSUNITS")
-            Dim Org As String = vbCrLf + "Enter the start point: "
-            Dim End1 As String = vbCrLf + "Enter the end point: "
+            Dim PromptStart As String = vbCrLf + "Enter the start point: "
+            Dim PromptEnd As String = vbCrLf + "Enter the end point: "
             ReDim PointStart(2)
             ReDim PointEnd(2)
             Do
                 Err.Clear()
-                PointStart = ThisDrawing.Utility.GetPoint(, Org)
+                PointStart = ThisDrawing.Utility.GetPoint(, PromptStart)
                 Application.DoEvents()
                 Application.DoEvents()
                 ' This error number ends the command, which is how a cancelled prompt exits. Any
@@ -82,7 +82,7 @@ Nazad:
                 Err.Clear()
                 ' Passing PointStart as the base point makes the prompt draw a rubber-band line
                 ' from it.
-                PointEnd = ThisDrawing.Utility.GetPoint(PointStart, End1)
+                PointEnd = ThisDrawing.Utility.GetPoint(PointStart, PromptEnd)
                 Application.DoEvents()
                 Application.DoEvents()
                 If Err.Number = -2147352567 Then
@@ -101,11 +101,11 @@ Nazad:
             pointMidl(1) = PointStart(1) + (PointEnd(1) - PointStart(1)) / 2
             pointMidl(2) = 0
             'Начало формирования текста Дименшена
-            Dim DimText1 As String
+            Dim DimTextString As String
             ' \A1; is the MText code for middle alignment, and each \P below starts a new line.
-            DimText1 = "\A1;"
+            DimTextString = "\A1;"
             'Если отмечено имя Дименшена
-            If .Check_Name.Checked = True Then DimText1 = DimText1 & DimName
+            If .Check_Name.Checked = True Then DimTextString = DimTextString & DimName
             'Если отмечено MM миллиметры
             If .Check_MM.Checked = True Then
                 ' INSUNITS 1 is treated as inches, 4 as millimetres and 6 as metres, as the
@@ -124,10 +124,10 @@ Nazad:
                 End If
                 ' Width and length are always shown as absolute values, so the order in which the
                 ' corners are picked does not matter.
-                DimText1 = DimText1 & "\P" & ConvertZnakMM(Math.Abs(DXmm)) & DimText2 _
+                DimTextString = DimTextString & "\P" & ConvertZnakMM(Math.Abs(DXmm)) & DimSeparator _
                                     & ConvertZnakMM(Math.Abs(DYmm))
                 'Если отмечено имя Дименшена
-                If .Check_NameMM.Checked = True Then DimText1 = DimText1 & " " & .Check_NameMM.Text
+                If .Check_NameMM.Checked = True Then DimTextString = DimTextString & " " & .Check_NameMM.Text
             End If
             'Если отмечено M метры
             If .Check_M.Checked = True Then
@@ -143,10 +143,10 @@ Nazad:
                     DXm = DX
                     DYm = DY
                 End If
-                DimText1 = DimText1 & "\P" & ConvertZnakM(Math.Abs(DXm)) & DimText2 _
+                DimTextString = DimTextString & "\P" & ConvertZnakM(Math.Abs(DXm)) & DimSeparator _
                                      & ConvertZnakM(Math.Abs(DYm))
                 'Если отмечено имя Дименшена
-                If .Check_NameM.Checked = True Then DimText1 = DimText1 & " " & .Check_NameM.Text
+                If .Check_NameM.Checked = True Then DimTextString = DimTextString & " " & .Check_NameM.Text
             End If
             'Если отмечено INCH Дюймы
             If .Check_Inch.Checked = True Then
@@ -163,13 +163,13 @@ Nazad:
                     DXInch = DX / 25.4 * 1000
                     DYInch = DY / 25.4 * 1000
                 End If
-                DimText1 = DimText1 & "\P" & ConvertInchesToFeet(Math.Abs(DXInch)) & DimText2 _
+                DimTextString = DimTextString & "\P" & ConvertInchesToFeet(Math.Abs(DXInch)) & DimSeparator _
                                      & ConvertInchesToFeet(Math.Abs(DYInch))
                 'Если отмечено имя Дименшена
-                If .Check_NameInch.Checked = True Then DimText1 = DimText1 & " " & .Check_NameInch.Text
+                If .Check_NameInch.Checked = True Then DimTextString = DimTextString & " " & .Check_NameInch.Text
             End If
             'Добавление и устанавливаем текст
-            DimText = ThisDrawing.ModelSpace.AddMText(pointMidl, Math.Abs(DX), DimText1)
+            DimText = ThisDrawing.ModelSpace.AddMText(pointMidl, Math.Abs(DX), DimTextString)
             ' 5 is middle-centre attachment, so the text is centred on pointMidl.
             DimText.AttachmentPoint = 5
             DimText.InsertionPoint = pointMidl
@@ -229,33 +229,31 @@ Nazad:
     Public Function ConvertDrob(ByRef RString As String) As String
         On Error Resume Next
         ConvertDrob = RString
-        Dim znamIn As Integer
-        Dim DrobMe As String, MinMe As String, ZnamMe As String
-        Dim PError1 = InStr(1, RString, "/", Microsoft.VisualBasic.CompareMethod.Text)
-        Dim PminMe As Integer, PznamMe As Integer
-        If PError1 = 0 Then
+        Dim i As Integer
+        Dim KonecMe As String, NachaloMe As String, DrobMe As String
+        Dim PSlesh = InStr(1, RString, "/", Microsoft.VisualBasic.CompareMethod.Text)
+        Dim PNachalo As Integer, PKonec As Integer
+        If PSlesh = 0 Then
             GoTo Nazad
         End If
-        For znamIn = PError1 To 1 Step -1
-            If Mid(RString, znamIn, 1) = " " Then
-                PminMe = znamIn 'Начало
+        For i = PSlesh To 1 Step -1
+            If Mid(RString, i, 1) = " " Then
+                PNachalo = i 'Начало
                 Exit For
             End If
         Next
-        For znamIn = PError1 To Len(RString)
-            If Mid(RString, znamIn, 1) = " " Or Mid(RString, znamIn, 1) = ControlChars.Quote Then
-                PznamMe = znamIn
+        For i = PSlesh To Len(RString)
+            If Mid(RString, i, 1) = " " Or Mid(RString, i, 1) = ControlChars.Quote Then
+                PKonec = i
                 Exit For
             End If
         Next
-        ZnamMe = Mid(RString, PminMe + 1, PznamMe - PminMe - 1)
-        MinMe = Mid(RString, PminMe + 1, PError1 - PminMe - 1)
-        DrobMe = Mid(RString, PError1 + 1, PznamMe - PError1 - 1)
-        MinMe = Left(RString, PminMe)
-        DrobMe = Mid(RString, PznamMe, Len(RString) - PError1 - 1)
-        MinMe = Replace(MinMe, " ", "")
-        DrobMe = Replace(DrobMe, " ", "")
-        ConvertDrob = MinMe & "{\H0.7x;\S" & ZnamMe & ";}" & DrobMe
+        DrobMe = Mid(RString, PNachalo + 1, PKonec - PNachalo - 1)
+        NachaloMe = Left(RString, PNachalo)
+        KonecMe = Mid(RString, PKonec, Len(RString) - PSlesh - 1)
+        NachaloMe = Replace(NachaloMe, " ", "")
+        KonecMe = Replace(KonecMe, " ", "")
+        ConvertDrob = NachaloMe & "{\H0.7x;\S" & DrobMe & ";}" & KonecMe
 Nazad:
     End Function
 End Module
