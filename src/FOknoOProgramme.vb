@@ -37,7 +37,7 @@ Public Class FOknoOProgramme
         End If
     End Sub
 
-    Private Sub Label_Site_Click(sender As Object, e As EventArgs) Handles TXT_Site.Click
+    Private Sub TXT_Site_Click(sender As Object, e As EventArgs) Handles TXT_Site.Click
         On Error Resume Next
         ShellExecute(Me.Handle.ToInt32, "open", TXT_Site.Text, "", "", SW_SHOW)
 

@@ -35,9 +35,9 @@ Public Class FOknoRoomDim
         Me.SetStyle(ControlStyles.UserPaint, True)
         Me.SetStyle(ControlStyles.AllPaintingInWmPaint, True)
         Me.SetStyle(ControlStyles.DoubleBuffer, True)
-        Dim x() As String
-        x = Environment.GetCommandLineArgs
-        If x.Length > 1 AndAlso x(1) = "Show" Then
+        Dim Argumenti() As String
+        Argumenti = Environment.GetCommandLineArgs
+        If Argumenti.Length > 1 AndAlso Argumenti(1) = "Show" Then
             Me.Show()
             Me.WindowState = FormWindowState.Normal
         End If
@@ -103,7 +103,7 @@ Public Class FOknoRoomDim
         Me.Enabled = False
         FOknoOProgramme.Show(Me)
     End Sub
-    Private Sub Click_VersiaCAD_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Combo_VersiaCAD.SelectedIndexChanged
+    Private Sub Combo_VersiaCAD_SelectedIndexChanged(sender As Object, e As EventArgs) Handles Combo_VersiaCAD.SelectedIndexChanged
         On Error Resume Next
         ' The AutoCAD number combo is enabled or disabled before the ZapuskProgrammi check, so it
         ' also follows a value set during start-up.

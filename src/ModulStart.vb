@@ -131,11 +131,11 @@ Module ModulStart
         ' An error here means no running instance was obtained, so the user is offered a new one.
         If (Err.Number <> 0) Then 'произошла ошибка при запуске приложения
 
-            Dim test As Boolean = False
+            Dim ZapustitCAD As Boolean = False
 
-            If (MsgBox(FOknoRoomDim.MSG0001.Text + vbCrLf + vbCrLf + FOknoRoomDim.MSG0002.Text, vbQuestion + vbYesNo, NamePrograma) = vbYes) Then test = True
+            If (MsgBox(FOknoRoomDim.MSG0001.Text + vbCrLf + vbCrLf + FOknoRoomDim.MSG0002.Text, vbQuestion + vbYesNo, NamePrograma) = vbYes) Then ZapustitCAD = True
 
-            If ((test = True)) Then
+            If ((ZapustitCAD = True)) Then
                 Err.Clear()
 
                 Select Case CADName 'Варианты переменых
@@ -261,8 +261,8 @@ Module ModulStart
                     If (InStr(1, KadVersia, "5.1", vbTextCompare) <> 0) Then
                         AppCADVersia = 51
                     Else
-                        Dim SearchMasive: SearchMasive = Split(KadVersia, ".")
-                        AppCADVersia = SearchMasive(0) & SearchMasive(1) 'склеиваем
+                        Dim ChastiVersii: ChastiVersii = Split(KadVersia, ".")
+                        AppCADVersia = ChastiVersii(0) & ChastiVersii(1) 'склеиваем
                     End If
 
                 End If
@@ -274,16 +274,16 @@ Module ModulStart
             Case "BricsCAD" 'брикс кад
 
                 Dim KadVersia As String = AppCAD.Version
-                Dim SearchMasive() As String = Split(KadVersia, ".")
+                Dim ChastiVersii() As String = Split(KadVersia, ".")
                 ' Major part only, e.g. "21.2.07" gives 21.
-                AppCADVersia = SearchMasive(0)
+                AppCADVersia = ChastiVersii(0)
 
             Case "GstarCAD" 'ГстарКад
 
                 Dim KadVersia As String = AppCAD.Version
-                Dim SearchMasive: SearchMasive = Split(KadVersia, ".")
+                Dim ChastiVersii: ChastiVersii = Split(KadVersia, ".")
                 ' Same joining as nanoCAD, e.g. "19.2" gives 192.
-                AppCADVersia = SearchMasive(0) & SearchMasive(1) 'склеиваем
+                AppCADVersia = ChastiVersii(0) & ChastiVersii(1) 'склеиваем
 
             Case Else 'другой кад
 
