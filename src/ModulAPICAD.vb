@@ -353,9 +353,9 @@ Module ModulAPICAD
         Select Case AppCADMarka
             Case "GstarCAD" 'GstarCAD
                 On Error Resume Next
-                Dim iiii = ThisDrawing.SelectionSets.Item(NameSelectionSets)
+                Dim SelectionItem = ThisDrawing.SelectionSets.Item(NameSelectionSets)
                 ' GstarCAD looks the set up by name instead of going through the collection.
-                If iiii = -1 Then
+                If SelectionItem = -1 Then
                     ThisDrawing.SelectionSets.Item(NameSelectionSets).Delete()
                     Exit Sub
                 Else
@@ -376,7 +376,7 @@ Module ModulAPICAD
     'ПЕРЕХОД В РАЗРЕШЕНИЯ В ПЛАН
     Sub SubSetActiveVidTOP()
         On Error Resume Next
-        Dim i As Integer
+        Dim TileMode As Integer
         Dim DirectionVector(2) As Double
         DirectionVector(0) = 0.0
         DirectionVector(1) = 0.0
@@ -385,32 +385,32 @@ Module ModulAPICAD
 
         ' TILEMODE 1 means model space. View, UCS and target are changed only there, never in a
         ' paper-space layout.
-        i = ThisDrawing.GetVariable("TILEMODE")
+        TileMode = ThisDrawing.GetVariable("TILEMODE")
 
-        If i = 1 Then
+        If TileMode = 1 Then
             Select Case AppCADMarka
 
                 Case "AutoCAD"
                     Dim ViewDirStart
-                    Dim ViewDirNew
+                    Dim Act_Viewport
                     ViewDirStart = ThisDrawing.GetVariable("VIEWDIR")
                     ' Nothing is reassigned when the view already looks down Z.
                     If ViewDirStart(0) <> 0 Or ViewDirStart(1) <> 0 Or ViewDirStart(2) <> 1 Then
-                        ViewDirNew = ThisDrawing.ActiveViewport
-                        ViewDirNew.Direction = DirectionVector
+                        Act_Viewport = ThisDrawing.ActiveViewport
+                        Act_Viewport.Direction = DirectionVector
                         ' A change to a viewport takes effect once it is set again as the active
                         ' viewport.
-                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {ViewDirNew})
+                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
                     End If
 
                 Case "nanoCAD"
                     Dim ViewDirStart
-                    Dim ViewDirNew
+                    Dim Act_Viewport
                     ViewDirStart = ThisDrawing.GetVariable("VIEWDIR")
                     If ViewDirStart(0) <> 0 Or ViewDirStart(1) <> 0 Or ViewDirStart(2) <> 1 Then
-                        ViewDirNew = ThisDrawing.ActiveViewport
-                        ViewDirNew.Direction = DirectionVector
-                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {ViewDirNew})
+                        Act_Viewport = ThisDrawing.ActiveViewport
+                        Act_Viewport.Direction = DirectionVector
+                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
                     End If
 
                 Case "ZWCAD"
@@ -419,22 +419,22 @@ Module ModulAPICAD
 
                 Case "BricsCAD"
                     Dim ViewDirStart
-                    Dim ViewDirNew
+                    Dim Act_Viewport
                     ViewDirStart = ThisDrawing.GetVariable("VIEWDIR")
                     If ViewDirStart(0) <> 0 Or ViewDirStart(1) <> 0 Or ViewDirStart(2) <> 1 Then
-                        ViewDirNew = ThisDrawing.ActiveViewport
-                        ViewDirNew.Direction = DirectionVector
-                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {ViewDirNew})
+                        Act_Viewport = ThisDrawing.ActiveViewport
+                        Act_Viewport.Direction = DirectionVector
+                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
                     End If
 
                 Case "GstarCAD"
                     Dim ViewDirStart
-                    Dim ViewDirNew
+                    Dim Act_Viewport
                     ViewDirStart = ThisDrawing.GetVariable("VIEWDIR")
                     If ViewDirStart(0) <> 0 Or ViewDirStart(1) <> 0 Or ViewDirStart(2) <> 1 Then
-                        ViewDirNew = ThisDrawing.ActiveViewport
-                        ViewDirNew.Direction = DirectionVector
-                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {ViewDirNew})
+                        Act_Viewport = ThisDrawing.ActiveViewport
+                        Act_Viewport.Direction = DirectionVector
+                        ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
                     End If
 
                 ' ProgeCAD is left in its current view.
@@ -451,9 +451,9 @@ Module ModulAPICAD
     'ПЕРЕХОД В СООТВЕТСТВИЕ  МСК
     Sub SubSetActiveUcs()
         On Error Resume Next
-        Dim i As Integer
-        i = ThisDrawing.GetVariable("TILEMODE")
-        If i = 1 Then
+        Dim TileMode As Integer
+        TileMode = ThisDrawing.GetVariable("TILEMODE")
+        If TileMode = 1 Then
             Select Case AppCADMarka
                 Case "AutoCAD"
                     ' WORLDUCS is 1 when the current UCS is the world one. The underscore prefixes
@@ -472,32 +472,32 @@ Module ModulAPICAD
     'ПЕРЕХОД ТОЧКА ЦЗ (ТАРГЕТ) В НОЛЬ
     Sub SubSetTARGET()
         On Error Resume Next
-        Dim i As Integer
+        Dim TileMode As Integer
         Dim Target
         Dim TranslateCoordinates
         Dim Act_Viewport
-        Dim Vtoka(2) As Double
+        Dim TochkaNol(2) As Double
 
-        i = ThisDrawing.GetVariable("TILEMODE")
-        If i = 1 Then
+        TileMode = ThisDrawing.GetVariable("TILEMODE")
+        If TileMode = 1 Then
             If AppCADMarka = "AutoCAD" Then
                 Target = ThisDrawing.GetVariable("TARGET")
                 TranslateCoordinates = ThisDrawing.Utility.TranslateCoordinates(Target, 0, 0, False)
                 ' Only X and Y are checked, so a target that differs only in Z is left as it is.
                 If TranslateCoordinates(0) <> 0.0 Or TranslateCoordinates(1) <> 0.0 Then
                     Act_Viewport = ThisDrawing.ActiveViewport
-                    Vtoka(0) = 0.0
-                    Vtoka(1) = 0.0
-                    Vtoka(2) = 0.0
-                    Act_Viewport.Target = Vtoka
+                    TochkaNol(0) = 0.0
+                    TochkaNol(1) = 0.0
+                    TochkaNol(2) = 0.0
+                    Act_Viewport.Target = TochkaNol
                     ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
                 End If
             Else
                 Act_Viewport = ThisDrawing.ActiveViewport
-                Vtoka(0) = 0.0
-                Vtoka(1) = 0.0
-                Vtoka(2) = 0.0
-                Act_Viewport.Target = Vtoka
+                TochkaNol(0) = 0.0
+                TochkaNol(1) = 0.0
+                TochkaNol(2) = 0.0
+                Act_Viewport.Target = TochkaNol
                 ThisDrawing.GetType.InvokeMember("ActiveViewport", System.Reflection.BindingFlags.SetProperty, Nothing, ThisDrawing, New Object() {Act_Viewport})
             End If
         End If
@@ -510,30 +510,30 @@ Module ModulAPICAD
     ''' </summary>
     Function FunctionGetDrawingPath() As String
         On Error Resume Next
-        Dim RomField As String = ThisDrawing.Path
+        Dim DukumentPutLocal As String = ThisDrawing.Path
         Select Case AppCADMarka
             Case "AutoCAD"
-                Return RomField
+                Return DukumentPutLocal
 
             Case "nanoCAD"
                 If AppCADVersia < 100 Then
-                    If InStr(1, RomField, ".dwg", CompareMethod.Text) <> 0 Then
-                        RomField = System.IO.Path.GetDirectoryName(RomField)
+                    If InStr(1, DukumentPutLocal, ".dwg", CompareMethod.Text) <> 0 Then
+                        DukumentPutLocal = System.IO.Path.GetDirectoryName(DukumentPutLocal)
                     End If
                 End If
-                Return RomField
+                Return DukumentPutLocal
 
             Case "ZWCAD"
-                Return RomField
+                Return DukumentPutLocal
 
             Case "BricsCAD"
                 Dim PositionSlesh As Integer
-                PositionSlesh = InStr(1, StrReverse(RomField), "\", CompareMethod.Text)
-                RomField = StrReverse(Mid(StrReverse(RomField), PositionSlesh + 1))
-                Return RomField
+                PositionSlesh = InStr(1, StrReverse(DukumentPutLocal), "\", CompareMethod.Text)
+                DukumentPutLocal = StrReverse(Mid(StrReverse(DukumentPutLocal), PositionSlesh + 1))
+                Return DukumentPutLocal
 
             Case Else
-                Return RomField
+                Return DukumentPutLocal
 
         End Select
     End Function
