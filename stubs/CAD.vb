@@ -24,7 +24,7 @@ Namespace CAD
         Protected Sub New(ByVal Imia As String, ByVal Versia As String)
             Version = Versia
             Caption = Imia & " - [Drawing1.dwg]"
-            ActiveDocument = New Document(Me)
+            ActiveDocument = New Document()
         End Sub
     End Class
 
@@ -85,13 +85,8 @@ Namespace CAD
     End Class
 
     Public Class Document
-        Public ReadOnly Property Application As Application
         Public ReadOnly Property Utility As New Utility()
         Public ReadOnly Property ModelSpace As New ModelSpace()
-
-        Friend Sub New(ByVal App As Application)
-            Application = App
-        End Sub
 
         ' INSUNITS 4 (millimetres), or the value of the environment variable CAD_INSUNITS.
         Public Function GetVariable(ByVal Imia As String) As Object
@@ -152,7 +147,7 @@ Namespace CAD
         ' A negative width is refused, as the CAD does.
         Public Function AddMText(ByVal InsertionPoint As Object, ByVal Width As Double, ByVal Text As String) As MText
             If Width < 0 Then Throw New COMException("Invalid input")
-            Dim Tekst As New MText With {.InsertionPoint = InsertionPoint, .Width = Width, .TextString = Text}
+            Dim Tekst As New MText With {.InsertionPoint = InsertionPoint, .TextString = Text}
             Teksti.Add(Tekst)
             Return Tekst
         End Function
@@ -161,7 +156,6 @@ Namespace CAD
     Public Class MText
         Private Tochka As Double()
         Public Property TextString As String
-        Public Property Width As Double
         Public Property Height As Double = 2.5
         Public Property AttachmentPoint As Integer = 1
 
